@@ -318,7 +318,7 @@ Partial Class Form1
         Me.Label4.ForeColor = System.Drawing.Color.Khaki
         Me.Label4.Location = New System.Drawing.Point(179, 17)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(61, 12)
+        Me.Label4.Size = New System.Drawing.Size(61, 14)
         Me.Label4.Text = "Label4"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
