@@ -149,13 +149,18 @@ Module Module1
 
     ' The maker's addresses are not known: these are placeholders.
     Sub mailTorvirel()
-        On Error Resume Next
-        Process.Start("mailto:info@example.com")
+        oeffnen("mailto:info@example.com")
     End Sub
 
     Sub wwwTorvirel()
+        oeffnen("http://www.example.com")
+    End Sub
+
+    ''' <summary>Hands an address to the system's handler; where Mono can't, xdg-open takes it.</summary>
+    Private Sub oeffnen(ByVal adresse As String)
         On Error Resume Next
-        Process.Start("http://www.example.com")
+        Process.Start(adresse)
+        If Err.Number <> 0 Then Process.Start("xdg-open", adresse)
     End Sub
 
     Sub VideoOff_On(ByVal nr As Integer, ByVal ein As Boolean)
