@@ -184,6 +184,7 @@ Partial Class Form1
         Me.ListView1.Items.Add(ListViewItem5)
         Me.ListView1.Items.Add(ListViewItem6)
         Me.ListView1.LargeImageList = Me.ImageList1
+        Me.ListView1.MultiSelect = False
         Me.ListView1.Location = New System.Drawing.Point(0, 36)
         Me.ListView1.Name = "ListView1"
         Me.ListView1.Size = New System.Drawing.Size(240, 201)
