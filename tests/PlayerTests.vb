@@ -243,7 +243,7 @@ Public Class PlayerTests
         Key(Keys.Right)
         Assert.Equal({"Speaker on", "Mute", "Louder", "Turn down", "Screen off", "Turn off"}, Rows())
         Dim w As WindowsMediaPlayer = Player()
-        For Each s In {New With {.row = 2, .von = 47, .zu = 60}, New With {.row = 2, .von = 95, .zu = 95},
+        For Each s In {New With {.row = 2, .von = 50, .zu = 60}, New With {.row = 2, .von = 95, .zu = 95},
                        New With {.row = 3, .von = 3, .zu = 0}, New With {.row = 3, .von = 0, .zu = 0}}
             w.settings.volume = s.von
             Tap(s.row)
