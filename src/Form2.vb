@@ -4,11 +4,6 @@
 ''' </summary>
 Public Class Form2
 
-    Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-    End Sub
-
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Sprache = 1 Then
             Text = "Settings"

@@ -5,11 +5,6 @@ Imports System.IO
 ''' </summary>
 Public Class Form7
 
-    Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-    End Sub
-
     Private Sub Form7_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Sprache = 1 Then
             Text = "Font"
