@@ -331,7 +331,7 @@ Public Class PlayerTests
     <Fact>
     Public Sub Font_IsShownAtOnce_AndAfterARestart()
         Start()
-        Dim name As String = FontFamily.Families.Last().Name
+        Dim name As String = FontFamily.Families.Last(Function(f) f.IsStyleAvailable(FontStyle.Regular)).Name
         answer = Sub(d)
                      DirectCast(d, Form7).ComboBox1.SelectedItem = name
                      DirectCast(d, Form7).NumericUpDown1.Value = 12
