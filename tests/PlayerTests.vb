@@ -73,17 +73,16 @@ Public Class PlayerTests
     End Sub
 
     ''' <summary>Writes "MP3 Player.ini" (folder, last file, unc) and starts the program.</summary>
-    Private Function Start(Optional ByVal folder As String = Nothing, Optional ByVal uncx As String = "") As Form1
+    Private Sub Start(Optional ByVal folder As String = Nothing, Optional ByVal uncx As String = "")
         File.WriteAllLines(apath() & "MP3 Player.ini", {If(folder, musik), "", uncx})
-        Return Restart()
-    End Function
+        Restart()
+    End Sub
 
-    Private Function Restart() As Form1
+    Private Sub Restart()
         If form IsNot Nothing Then form.Timer1.Dispose()
         form = New Form1()
         form.Show()
-        Return form
-    End Function
+    End Sub
 
     Private Shared Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
         target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
